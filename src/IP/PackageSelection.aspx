@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="PackageSelection.aspx.vb" Inherits="IP_PackageSelection" %>
+<%@ Page Language="VB" AutoEventWireup="false" CodeBehind="PackageSelection.aspx.vb" Inherits="IP_PackageSelection" %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">
 <html xmlns="http://www.w3.org/1999/xhtml">
@@ -312,7 +312,7 @@
                             </asp:Label>
                         </div>
                         <div id="DvDataTable" runat="server" style="color: Black; width: 100%; margin-top: -10px;
-                            height: auto; padding-top: 10px; float: left; height: 24%;">
+                            padding-top: 10px; float: left; height: 24%;">
                             <asp:Repeater ID="rptPackage" runat="server">
                                 <HeaderTemplate>
                                     <table style="width: 100%; text-align: center;" class="ProTable">
