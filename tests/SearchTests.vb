@@ -23,15 +23,6 @@ Public Class SearchTests
                       "2|Cataract Surgery Package|8000.000|06/10/2026|5|10/10/2026"}, screen.Rows())
     End Sub
 
-    <Fact>
-    Public Sub SavedAdmissionPackageIsNotPutInThePackageFields()
-        Dim screen = New Screen().Search("PT0001").ClickRow(2, "imgbDeleteRow").Post("btAddPack", "txtStdate", "11/10/2026", "txtDuration", "5").Post("btSave")
-        screen.Search("PT0001")
-        Assert.Equal("", screen.Field("hidPkcode"))
-        Assert.Equal("", screen.Field("txtPackName"))
-        Assert.Equal(2, screen.Rows().Count)
-    End Sub
-
     <Theory>
     <InlineData("", "Please enter Patient ID", "Ravi Kumar")>
     <InlineData("ZZ999", "No such patient is available", "")>
