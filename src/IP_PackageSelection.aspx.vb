@@ -206,7 +206,7 @@ Partial Public Class IP_PackageSelection
             txtSalutation.Value = ""
             hidIpno.Value = ""
             hidPkcode.Value = ""
-            rptPackage.DataSource = Nothing
+            rptPackage.DataSource = New DataTable()
             rptPackage.DataBind()
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")

@@ -83,11 +83,14 @@ Public Class PackageTests
 
     <Fact>
     Public Sub ClearAllEmptiesTheScreen()
-        Dim screen = New Screen().Search("PT0001").Post("btClear")
+        Dim screen = New Screen().Search("PT0001").Post("", "btClear", "Clear [Alt+C]")
         For Each name In {"txtPatientID", "txtName", "txtAddress1", "txtIpno", "hidIpno", "txtAdmissionDate", "txtPackName", "hidPkcode"}
             Assert.Equal(name & "=", name & "=" & screen.Field(name))
         Next
         Assert.Empty(screen.Rows())
+        screen.Search("PT0006").Post("btAddPack")
+        Assert.Empty(screen.Messages())
+        Assert.Equal({"1|Knee Replacement Package|150000.000|01/11/2026|10|10/11/2026"}, screen.Rows())
     End Sub
 
     <Fact>
