@@ -79,15 +79,18 @@
                 float: none;
             }
     </style>
+    <script type="text/javascript" src="../jQuery/jquery.min.js"></script>
     <script type="text/javascript" language="javascript">
         $(document).ready(function () {
             $('body').on('keydown', '#txtPackName', '', function (event) {
                 if (event.keyCode == 13) {
                     $('#<%=btSave.ClientID%>').trigger("click");
+                }
             });
             $('body').on('keydown', '#txtPatientID', '', function (event) {
                 if (event.keyCode == 13) {
                     $('#<%=btnPatientSearch.ClientID%>').trigger("click");
+                }
             });
         });
     </script>
