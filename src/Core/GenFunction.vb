@@ -7,7 +7,7 @@ Namespace Cylaza.Mediware.CAS.Core
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal userName As String, ByVal formName As String)
             Dim path As String = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ConfigurationManager.AppSettings("LogFile"))
             Directory.CreateDirectory(System.IO.Path.GetDirectoryName(path))
-            File.AppendAllText(path, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " | " & formName & " | " & userName & " | " & message & Environment.NewLine & If(ex Is Nothing, "", ex.ToString() & Environment.NewLine))
+            File.AppendAllText(path, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " | " & formName & " | " & userName & " | " & message & Environment.NewLine & ex.ToString() & Environment.NewLine)
         End Sub
 
         Public Sub RunScript(ByVal page As Page, ByVal [Script] As String, Optional ByVal addScriptTag As Boolean = False)

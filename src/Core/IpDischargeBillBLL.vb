@@ -16,19 +16,18 @@ Namespace Cylaza.Mediware.CAS.Core
                 " WHERE a.ipno = @p0 AND a.ho_code = @p1 AND a.ipd_disc IS NOT NULL", ipNo, hoCode)
         End Function
 
-        'The admission's saved packages, dates as dd/MM/yyyy; each filter that is not "" narrows them.
+        'The admission's saved packages (of pkCode when it is not ""), dates as dd/MM/yyyy.
         Public Function GetPatientPackageDetails(ByVal ipNo As String, ByVal patientNo As String, ByVal pkCode As String, ByVal hoCode As String) As DataTable
             Return GetTable("SELECT row_number() OVER (ORDER BY pp.stdate, pp.pk_code) AS slno, pp.pk_code, pk.pkc_desc, pp.amount," &
                 " to_char(pp.stdate, 'DD/MM/YYYY') AS stdate, pp.duration, to_char(pp.enddate, 'DD/MM/YYYY') AS enddate" &
-                " FROM patient_package pp JOIN package pk ON pk.pk_code = pp.pk_code JOIN ip_admission a ON a.ipno = pp.ipno" &
-                " WHERE pp.ipno = @p0 AND (@p1 = '' OR pp.ptno = @p1) AND (@p2 = '' OR pp.pk_code = @p2) AND (@p3 = '' OR a.ho_code = @p3)" &
-                " ORDER BY slno", ipNo, patientNo, pkCode, hoCode)
+                " FROM patient_package pp JOIN package pk ON pk.pk_code = pp.pk_code" &
+                " WHERE pp.ipno = @p0 AND (@p1 = '' OR pp.pk_code = @p1) ORDER BY slno", ipNo, pkCode)
         End Function
 
-        'Billed amounts of the admission per package; pkCode, when given, narrows them to that package.
+        'Billed amounts of the admission per package.
         Public Function GetPackageBillingAmountDetails(ByVal ipNo As String, ByVal pkCode As String) As DataTable
             Return GetTable("SELECT pk_code, sum(amount) AS amount FROM ip_bill_item" &
-                " WHERE ipno = @p0 AND pk_code IS NOT NULL AND (@p1 = '' OR pk_code = @p1) GROUP BY pk_code", ipNo, pkCode)
+                " WHERE ipno = @p0 AND pk_code IS NOT NULL GROUP BY pk_code", ipNo)
         End Function
 
         'Replaces the admission's saved packages by the list: "True" when saved, else "False".
