@@ -148,10 +148,8 @@ Partial Public Class IP_PackageSelection
             Dim IpDiscBLL As New IpDischargeBillBLL
             _dtTemp.Clear()
             _dtTemp = IpDiscBLL.GetPatientPackageDetails(hidIpno.Value, "", "", "")
-            If (_dtTemp.Rows.Count > 0) Then
-                rptPackage.DataSource = _dtTemp
-                rptPackage.DataBind()
-            End If
+            rptPackage.DataSource = _dtTemp
+            rptPackage.DataBind()
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try

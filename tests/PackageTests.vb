@@ -37,11 +37,16 @@ Public Class PackageTests
 
     <Fact>
     Public Sub AddingAListedPackageAgainIsRefusedAsDuplicated()
-        Dim screen = New Screen().Search("PT0006").Post("btAddPack")
-        Assert.Equal({"1|Knee Replacement Package|150000.000|01/11/2026|10|10/11/2026"}, screen.Rows())
-        screen.Search("PT0006").Post("btAddPack")
+        Dim screen = New Screen().Search("PT0001").Post("btAddPack", "hidPkcode", "PK03", "txtPackName", "Cataract Surgery Package", "txtStdate", "11/10/2026", "txtDuration", "5")
         Assert.Equal({"Package duplicated... "}, screen.Messages())
-        Assert.Single(screen.Rows())
+        Assert.Equal(2, screen.Rows().Count)
+    End Sub
+
+    <Fact>
+    Public Sub ASearchListsOnlyThatPatientsPackages()
+        Dim screen = New Screen().Search("PT0001").Search("PT0006")
+        Assert.Empty(screen.Rows())
+        Assert.Equal("Knee Replacement Package", screen.Field("txtPackName"))
     End Sub
 
     <Fact>
