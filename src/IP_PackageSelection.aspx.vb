@@ -115,6 +115,7 @@ Partial Public Class IP_PackageSelection
                         txtPackName.Value = IIf(IsDBNull(ippkdt.Rows(0)("Pkc_Desc").ToString()), "", ippkdt.Rows(0)("Pkc_Desc").ToString())
                         hidPkcode.Value = IIf(IsDBNull(ippkdt.Rows(0)("Pk_Code").ToString()), "", ippkdt.Rows(0)("Pk_Code").ToString())
                         txtAmount.Value = IIf(IsDBNull(ippkdt.Rows(0)("Amount").ToString()), 0, Val(ippkdt.Rows(0)("Amount").ToString()))
+                        hidEdit.Value = ""
                     End If
                     If Not hidPkcode.Value.Trim() = "" Then
                         txtStdate.Value = _genFun.GetDateString(CDate(_patientDS.Rows(0)("Ipd_Date")), "dd/MM/yyyy")
@@ -204,6 +205,7 @@ Partial Public Class IP_PackageSelection
             txtSalutation.Value = ""
             hidIpno.Value = ""
             hidPkcode.Value = ""
+            hidEdit.Value = ""
             rptPackage.DataSource = New DataTable()
             rptPackage.DataBind()
         Catch ex As Exception

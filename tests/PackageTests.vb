@@ -50,6 +50,14 @@ Public Class PackageTests
     End Sub
 
     <Fact>
+    Public Sub AnUnfinishedEditEndsWhenTheFieldsStopHoldingItsRow()
+        Dim screen = New Screen().Search("PT0001").ClickRow(2, "imgbEditRow").Post("", "btClear", "Clear [Alt+C]")
+        Assert.Equal("", screen.Field("hidEdit"))
+        screen.Search("PT0001").ClickRow(2, "imgbEditRow").Search("PT0006").Post("btAddPack")
+        Assert.Equal({"1|Knee Replacement Package|150000.000|01/11/2026|10|10/11/2026"}, screen.Rows())
+    End Sub
+
+    <Fact>
     Public Sub EditThenAddReplacesTheRow()
         Dim screen = New Screen().Search("PT0001").ClickRow(2, "imgbEditRow")
         Assert.Equal({"Cataract Surgery Package", "PK03", "8000.000", "06/10/2026", "5", "10/10/2026"}, PackageFieldValues(screen))
