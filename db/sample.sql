@@ -1,7 +1,7 @@
 -- Sample data; running it again puts the database back as it was.
 TRUNCATE hospital, patient, mrd_patient_message, package, ip_admission, discharge_bill, ip_bill_item, patient_package RESTART IDENTITY;
 
-INSERT INTO hospital VALUES ('H01', 'City General Hospital', 3);
+INSERT INTO hospital VALUES ('H00', 'Town Clinic', 2), ('H01', 'City General Hospital', 3);
 
 INSERT INTO package VALUES
     ('PK01', 'Appendectomy Package', 15000),
