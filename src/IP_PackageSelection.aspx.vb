@@ -457,6 +457,7 @@ Partial Public Class IP_PackageSelection
                     Next
                     rptPackage.DataSource = dtTmp
                     rptPackage.DataBind()
+                    If e.CommandArgument = hidPkcode.Value Then hidEdit.Value = ""
             End Select
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")

@@ -50,11 +50,14 @@ Public Class PackageTests
     End Sub
 
     <Fact>
-    Public Sub AnUnfinishedEditEndsWhenTheFieldsStopHoldingItsRow()
+    Public Sub AnUnfinishedEditEndsWhenItsRowLeavesTheFieldsOrTheList()
         Dim screen = New Screen().Search("PT0001").ClickRow(2, "imgbEditRow").Post("", "btClear", "Clear [Alt+C]")
         Assert.Equal("", screen.Field("hidEdit"))
         screen.Search("PT0001").ClickRow(2, "imgbEditRow").Search("PT0006").Post("btAddPack")
         Assert.Equal({"1|Knee Replacement Package|150000.000|01/11/2026|10|10/11/2026"}, screen.Rows())
+        screen.Search("PT0001").ClickRow(2, "imgbEditRow").ClickRow(2, "imgbDeleteRow").Post("btAddPack")
+        Assert.Equal({"1|Normal Delivery Package|12000.500|01/10/2026|5|05/10/2026",
+                      "2|Cataract Surgery Package|8000.000|06/10/2026|5|10/10/2026"}, screen.Rows())
     End Sub
 
     <Fact>
