@@ -8,7 +8,6 @@ Imports System.Web.UI.WebControls
 
 Partial Public Class IP_PackageSelection
     Inherits System.Web.UI.Page
-    Dim _ipAdmissionBll As New IPAdmissionBLL()
     Dim _genFun As New GenFunction
     Dim decCount As Integer
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -31,7 +30,6 @@ Partial Public Class IP_PackageSelection
     Protected Sub btnPatientSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPatientSearch.Click
         Dim valid As String
         Dim reg As New RegistrationBLL
-        Dim _ipAdBll As New IPAdmissionBLL
         If txtPatientID.Value = "" Then
             _genFun.RunScript(Me, "ShowError('Warning','Please enter Patient ID');", False)
             txtPatientID.Focus()
@@ -55,12 +53,10 @@ Partial Public Class IP_PackageSelection
     End Sub
     Public Sub LoadPatientInfo()
         Try
-            Dim _dtTemp As New DataTable
             Dim IpDiscBLL As New IpDischargeBillBLL
             Dim billBll As New BillingBLL
             Dim _patientDS As DataTable
             Dim msg As String
-            Dim errmsg As String
             Dim blockStatus As Boolean
             Dim patientId As String
             Dim ipNo As String
@@ -69,7 +65,6 @@ Partial Public Class IP_PackageSelection
             If blockStatus = False Then Exit Sub
             _patientDS = New DataTable()
             msg = billBll.CheckPatientAdmittedStatus(patientId)
-            errmsg = ""
             If Not msg = "N" Then
             End If
 
@@ -159,7 +154,6 @@ Partial Public Class IP_PackageSelection
         Dim mrdLinkBll As New MRDPatientLinkingBLL
         Dim dtblock As New DataTable
         Dim m As String = ""
-        Dim _genFun As New GenFunction
         Try
             dtblock = mrdLinkBll.CheckPatientMessage(PatientNo)
 
@@ -248,11 +242,9 @@ Partial Public Class IP_PackageSelection
     End Sub
     Protected Sub btAddPack_ServerClick(sender As Object, e As EventArgs) Handles btAddPack.ServerClick
         Try
-            Dim exMsg As String
             Dim dtsd As DateTime
             Dim dted As DateTime
             Dim dtd As DateTime
-            Dim dd As Integer
             If txtPackName.Value.Trim() = "" Or hidPkcode.Value.Trim() = "" Then
                 setalert("Enter package details.")
                 txtPackName.Focus()
@@ -353,7 +345,6 @@ Partial Public Class IP_PackageSelection
                 tbl.Rows.Add(rtmp)
             End If
 
-            dd = 0
             'Code to check package overlap
             Dim rTmpSD As Date, rTmpED As Date
             For i As Integer = 0 To tbl.Rows.Count - 1
@@ -395,7 +386,6 @@ Partial Public Class IP_PackageSelection
 
     Protected Sub rptPackage_ItemCommand(source As Object, e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles rptPackage.ItemCommand
         Try
-            Dim iRow As Integer = 0
             Select Case e.CommandName
                 Case "Edit"
                     For i As Integer = 0 To rptPackage.Items.Count - 1
