@@ -9,7 +9,6 @@ Imports System.Web.UI.WebControls
 Partial Public Class IP_PackageSelection
     Inherits System.Web.UI.Page
     Dim _genFun As New GenFunction
-    Dim decCount As Integer
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             If Not IsPostBack Then
@@ -19,8 +18,7 @@ Partial Public Class IP_PackageSelection
                 Dim hosdec_bll As New HospitalBLL
                 Dim hosdeccri As New Criteria()
                 hosdec_dto = hosdec_bll.Retrieve(hosdeccri)(0)
-                decCount = Convert.ToInt32(Convert.ToDecimal(hosdec_dto.HospitalDecimal))
-                hidDecimal.Value = decCount
+                hidDecimal.Value = Convert.ToInt32(hosdec_dto.HospitalDecimal)
             End If
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
@@ -37,8 +35,7 @@ Partial Public Class IP_PackageSelection
         Else
             Dim patientId = txtPatientID.Value
             Dim patientbl As New PatientBLL()
-            Dim conp = patientbl.PatientNumberConvert(patientId.Trim())
-            txtPatientID.Value = conp
+            txtPatientID.Value = patientbl.PatientNumberConvert(patientId.Trim())
             valid = ""
             valid = reg.CheckValidOpNumber(txtPatientID.Value)
             If valid = "False" Or valid = "0" Then
@@ -372,7 +369,7 @@ Partial Public Class IP_PackageSelection
             hidEdit.Value = ""
         Catch ex As Exception
             Dim exMsg As String
-            exMsg = ex.Message.ToString()
+            exMsg = ex.Message
             If InStr(UCase(exMsg), "Column 'Pk_Code' is constrained to be unique", CompareMethod.Text) > 0 Then
                 If InStr(UCase(exMsg), "Pk_Code", CompareMethod.Text) > 0 Then
                     setalert("Package duplicated... ")
@@ -493,12 +490,8 @@ Partial Public Class IP_PackageSelection
                 Exit Sub
             End If
 
-            Dim savestatus As String
-            savestatus = _dis.SavePatientPackageDetails(packbo)
-            If savestatus = "True" Then
-                Dim msg As String
-                msg = "Data saved successfully."
-                _genFun.RunScript(Me, "ShowError('Info','" & msg & "');$('#btSave').removeAttr('disabled')", True)
+            If _dis.SavePatientPackageDetails(packbo) = "True" Then
+                _genFun.RunScript(Me, "ShowError('Info','Data saved successfully.');$('#btSave').removeAttr('disabled')", True)
                 BindPackage()
             Else
                 _genFun.RunScript(Me, "ShowError('Warning','Failed to Save');$('#btSave').removeAttr('disabled')", True)
