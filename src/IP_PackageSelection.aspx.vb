@@ -14,7 +14,7 @@ Partial Public Class IP_PackageSelection
             If Not IsPostBack Then
                 txtPatientID.Focus()
                 'Decimal places in Hospital Master
-                Dim hosdec_dto As New HospitalDto
+                Dim hosdec_dto As HospitalDto
                 Dim hosdec_bll As New HospitalBLL
                 Dim hosdeccri As New Criteria()
                 hosdec_dto = hosdec_bll.Retrieve(hosdeccri)(0)
@@ -36,7 +36,6 @@ Partial Public Class IP_PackageSelection
             Dim patientId = txtPatientID.Value
             Dim patientbl As New PatientBLL()
             txtPatientID.Value = patientbl.PatientNumberConvert(patientId.Trim())
-            valid = ""
             valid = reg.CheckValidOpNumber(txtPatientID.Value)
             If valid = "False" Or valid = "0" Then
                 _genFun.RunScript(Me, "ShowError('Warning','No such patient is available');", False)
@@ -60,7 +59,6 @@ Partial Public Class IP_PackageSelection
             patientId = txtPatientID.Value
             blockStatus = CheckBlockPatient(patientId)
             If blockStatus = False Then Exit Sub
-            _patientDS = New DataTable()
             msg = billBll.CheckPatientAdmittedStatus(patientId)
             If Not msg = "N" Then
             End If
@@ -99,10 +97,9 @@ Partial Public Class IP_PackageSelection
 
                     Dim disBll As New IpDischargeBillBLL()
                     Dim ipAdmisBll As New IPAdmissionBLL()
-                    Dim ippkdt As New DataTable
+                    Dim ippkdt As DataTable
                     ippkdt = disBll.GetPatientPackageDetails(hidIpno.Value, "", _patientDS.Rows(0)("Pk_Code").ToString(), "") 'Pk_Code
                     If ippkdt.Rows.Count = 0 And Not _patientDS.Rows(0)("Pk_Code").ToString() = "" Then
-                        ippkdt.Clear()
                         ippkdt = ipAdmisBll.GetDatatableForPackage("", _patientDS.Rows(0)("Pk_Code").ToString()) 'Pk_Code
                         txtPackName.Value = IIf(IsDBNull(ippkdt.Rows(0)("Pkc_Desc").ToString()), "", ippkdt.Rows(0)("Pkc_Desc").ToString())
                         hidPkcode.Value = IIf(IsDBNull(ippkdt.Rows(0)("Pk_Code").ToString()), "", ippkdt.Rows(0)("Pk_Code").ToString())
@@ -137,9 +134,8 @@ Partial Public Class IP_PackageSelection
     End Sub
     Public Sub BindPackage()
         Try
-            Dim _dtTemp As New DataTable
+            Dim _dtTemp As DataTable
             Dim IpDiscBLL As New IpDischargeBillBLL
-            _dtTemp.Clear()
             _dtTemp = IpDiscBLL.GetPatientPackageDetails(hidIpno.Value, "", "", "")
             rptPackage.DataSource = _dtTemp
             rptPackage.DataBind()
@@ -149,7 +145,7 @@ Partial Public Class IP_PackageSelection
     End Sub
     Private Function CheckBlockPatient(ByVal PatientNo As String) As Boolean
         Dim mrdLinkBll As New MRDPatientLinkingBLL
-        Dim dtblock As New DataTable
+        Dim dtblock As DataTable
         Dim m As String = ""
         Try
             dtblock = mrdLinkBll.CheckPatientMessage(PatientNo)
@@ -328,7 +324,6 @@ Partial Public Class IP_PackageSelection
                     tbl.Rows.Add(rtmp)
                 End If
 
-                ritem = Nothing
             Next
             If hidEdit.Value = "" Then
                 rtmp = tbl.NewRow
@@ -425,7 +420,7 @@ Partial Public Class IP_PackageSelection
                         Else
                             'Does not permit user to delete item after billing
                             Dim disBll As New IpDischargeBillBLL()
-                            Dim prodbilldt = New DataTable()
+                            Dim prodbilldt As DataTable
                             prodbilldt = disBll.GetPackageBillingAmountDetails(hidIpno.Value, "")
                             If prodbilldt.Rows.Count > 0 Then
                                 Dim billpkcode As String
@@ -440,7 +435,6 @@ Partial Public Class IP_PackageSelection
                             End If
                         End If
 
-                        ritem = Nothing
                     Next
                     rptPackage.DataSource = dtTmp
                     rptPackage.DataBind()
@@ -483,7 +477,6 @@ Partial Public Class IP_PackageSelection
                     pack.EndDate = dted
                     pack.PknAmount = Val(CType(ritem.FindControl("hidAmount"), HtmlInputHidden).Value)
                     packbo.Add(pack)
-                    ritem = Nothing
                 Next
             Else
                 _genFun.RunScript(Me, "ShowError('Warning','Select any package');$('#btSave').removeAttr('disabled')", True)
