@@ -55,7 +55,6 @@ Partial Public Class IP_PackageSelection
             Dim msg As String
             Dim blockStatus As Boolean
             Dim patientId As String
-            Dim ipNo As String
             patientId = txtPatientID.Value
             blockStatus = CheckBlockPatient(patientId)
             If blockStatus = False Then Exit Sub
