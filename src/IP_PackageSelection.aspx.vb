@@ -145,14 +145,14 @@ Partial Public Class IP_PackageSelection
     Private Function CheckBlockPatient(ByVal PatientNo As String) As Boolean
         Dim mrdLinkBll As New MRDPatientLinkingBLL
         Dim dtblock As DataTable
-        Dim m As String = ""
+        Dim msg As String = ""
         Try
             dtblock = mrdLinkBll.CheckPatientMessage(PatientNo)
 
             If dtblock.Rows.Count > 0 Then
-                m = dtblock.Rows(0).Item("DESCR").ToString
-                If Not m = "" Then
-                    _genFun.RunScript(Me, "ShowError('Warning() ','" & HttpUtility.JavaScriptStringEncode(m) & "');", False)
+                msg = dtblock.Rows(0).Item("DESCR").ToString
+                If Not msg = "" Then
+                    _genFun.RunScript(Me, "ShowError('Warning() ','" & HttpUtility.JavaScriptStringEncode(msg) & "');", False)
                     txtPatientID.Value = ""
                     txtPatientID.Focus()
                     ClearData()
@@ -234,16 +234,16 @@ Partial Public Class IP_PackageSelection
     End Sub
     Protected Sub btAddPack_ServerClick(sender As Object, e As EventArgs) Handles btAddPack.ServerClick
         Try
-            Dim dtsd As DateTime
-            Dim dted As DateTime
-            Dim dtd As DateTime
+            Dim admissionDate As DateTime
+            Dim dischargeDate As DateTime
+            Dim stdate As DateTime
             If txtPackName.Value.Trim() = "" Or hidPkcode.Value.Trim() = "" Then
                 setalert("Enter package details.")
                 txtPackName.Focus()
                 Exit Sub
             End If
-            _genFun.ConvertToDate(txtAdmissionDate.Value, dtsd, "dd/MM/yyyy")
-            _genFun.ConvertToDate(hidDisdate.Value, dted, "dd/MM/yyyy")
+            _genFun.ConvertToDate(txtAdmissionDate.Value, admissionDate, "dd/MM/yyyy")
+            _genFun.ConvertToDate(hidDisdate.Value, dischargeDate, "dd/MM/yyyy")
             If txtStdate.Value = "" Then
                 setalert("Enter package start date.")
                 txtStdate.Focus()
@@ -255,12 +255,12 @@ Partial Public Class IP_PackageSelection
                 Exit Sub
             End If
             Dim edate As DateTime
-            _genFun.ConvertToDate(txtStdate.Value, dtd, "dd/MM/yyyy")
-            Dim D As Integer = Val(txtDuration.Value)
-            edate = dtd.AddDays(D - 1)
+            _genFun.ConvertToDate(txtStdate.Value, stdate, "dd/MM/yyyy")
+            Dim duration As Integer = Val(txtDuration.Value)
+            edate = stdate.AddDays(duration - 1)
             txtEndDate.Value = _genFun.GetDateString(edate, "dd/MM/yyyy")
             _genFun.ConvertToDate(txtEndDate.Value, edate, "dd/MM/yyyy")
-            If dtd.Date < dtsd.Date Then
+            If stdate.Date < admissionDate.Date Then
                 setalert("Package start date cannot be less than admission date.")
                 txtStdate.Focus()
                 Exit Sub
@@ -272,7 +272,7 @@ Partial Public Class IP_PackageSelection
                 Exit Sub
             End If
 
-            If edate.Date > dted.Date Then
+            If edate.Date > dischargeDate.Date Then
                 setalert("Package end date cannot be greater than discharge date.")
                 txtDuration.Focus()
                 Exit Sub
@@ -339,13 +339,13 @@ Partial Public Class IP_PackageSelection
             'Code to check package overlap
             Dim rTmpSD As Date, rTmpED As Date
             For i As Integer = 0 To tbl.Rows.Count - 1
-                _genFun.ConvertToDate(tbl.Rows(i)("Stdate"), dtd, "dd/MM/yyyy")
+                _genFun.ConvertToDate(tbl.Rows(i)("Stdate"), stdate, "dd/MM/yyyy")
                 _genFun.ConvertToDate(tbl.Rows(i)("EndDate"), edate, "dd/MM/yyyy")
                 For j As Integer = 0 To tbl.Rows.Count - 1
                     If i = j Then Continue For
                     _genFun.ConvertToDate(tbl.Rows(j)("Stdate"), rTmpSD, "dd/MM/yyyy")
                     _genFun.ConvertToDate(tbl.Rows(j)("EndDate"), rTmpED, "dd/MM/yyyy")
-                    If (rTmpSD >= dtd And rTmpSD <= edate) Or (rTmpED >= dtd And rTmpED <= edate) Then
+                    If (rTmpSD >= stdate And rTmpSD <= edate) Or (rTmpED >= stdate And rTmpED <= edate) Then
                         setalert("Another package exist for same period.")
                         txtDuration.Focus()
                         Exit Sub
